@@ -1,0 +1,566 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCustomerRefer
+    Inherits 契約書管理S.BaseForm
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtCode = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtNameKanji = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.txtNameKana = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtTodofuken = New System.Windows.Forms.TextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.txtSikutyoson = New System.Windows.Forms.TextBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.txtBanti = New System.Windows.Forms.TextBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.txtBuilding = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.txtTel = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.txtFax = New System.Windows.Forms.TextBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.cbOwnCompanyFlag = New System.Windows.Forms.CheckBox()
+        Me.txtPaymentDay = New System.Windows.Forms.TextBox()
+        Me.txtClosingDay = New System.Windows.Forms.TextBox()
+        Me.cbDeleteFlag = New System.Windows.Forms.CheckBox()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.txtZipCode2 = New System.Windows.Forms.TextBox()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.txtZipCode1 = New System.Windows.Forms.TextBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.txtNote = New System.Windows.Forms.TextBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.cbPartnerCompanyFlag = New System.Windows.Forms.CheckBox()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.txtExpirationDay = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'btnBack
+        '
+        Me.btnBack.Location = New System.Drawing.Point(384, 405)
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label1.Location = New System.Drawing.Point(17, 37)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(110, 20)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "取引先コード"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtCode
+        '
+        Me.txtCode.Location = New System.Drawing.Point(126, 37)
+        Me.txtCode.Name = "txtCode"
+        Me.txtCode.ReadOnly = True
+        Me.txtCode.Size = New System.Drawing.Size(60, 20)
+        Me.txtCode.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.Location = New System.Drawing.Point(17, 56)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(110, 20)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "会社名"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtNameKanji
+        '
+        Me.txtNameKanji.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtNameKanji.Location = New System.Drawing.Point(126, 56)
+        Me.txtNameKanji.MaxLength = 50
+        Me.txtNameKanji.Name = "txtNameKanji"
+        Me.txtNameKanji.ReadOnly = True
+        Me.txtNameKanji.Size = New System.Drawing.Size(714, 20)
+        Me.txtNameKanji.TabIndex = 3
+        Me.txtNameKanji.Text = "あいうえおあいうえおあいうえおあいうえお"
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label3.Location = New System.Drawing.Point(17, 75)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(110, 20)
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "フリガナ"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtNameKana
+        '
+        Me.txtNameKana.ImeMode = System.Windows.Forms.ImeMode.Katakana
+        Me.txtNameKana.Location = New System.Drawing.Point(126, 75)
+        Me.txtNameKana.MaxLength = 50
+        Me.txtNameKana.Name = "txtNameKana"
+        Me.txtNameKana.ReadOnly = True
+        Me.txtNameKana.Size = New System.Drawing.Size(714, 20)
+        Me.txtNameKana.TabIndex = 5
+        '
+        'Label4
+        '
+        Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label4.Location = New System.Drawing.Point(17, 98)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(146, 20)
+        Me.Label4.TabIndex = 6
+        Me.Label4.Text = "自社検索時に表示"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label5
+        '
+        Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label5.Location = New System.Drawing.Point(17, 140)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(110, 20)
+        Me.Label5.TabIndex = 10
+        Me.Label5.Text = "郵便番号"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label6
+        '
+        Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label6.Location = New System.Drawing.Point(17, 159)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(110, 20)
+        Me.Label6.TabIndex = 14
+        Me.Label6.Text = "都道府県"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtTodofuken
+        '
+        Me.txtTodofuken.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtTodofuken.Location = New System.Drawing.Point(126, 159)
+        Me.txtTodofuken.MaxLength = 4
+        Me.txtTodofuken.Name = "txtTodofuken"
+        Me.txtTodofuken.ReadOnly = True
+        Me.txtTodofuken.Size = New System.Drawing.Size(80, 20)
+        Me.txtTodofuken.TabIndex = 15
+        '
+        'Label7
+        '
+        Me.Label7.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label7.Location = New System.Drawing.Point(17, 178)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(110, 20)
+        Me.Label7.TabIndex = 16
+        Me.Label7.Text = "市区町村"
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtSikutyoson
+        '
+        Me.txtSikutyoson.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtSikutyoson.Location = New System.Drawing.Point(126, 178)
+        Me.txtSikutyoson.MaxLength = 20
+        Me.txtSikutyoson.Name = "txtSikutyoson"
+        Me.txtSikutyoson.ReadOnly = True
+        Me.txtSikutyoson.Size = New System.Drawing.Size(300, 20)
+        Me.txtSikutyoson.TabIndex = 17
+        '
+        'Label8
+        '
+        Me.Label8.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label8.Location = New System.Drawing.Point(17, 197)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(110, 20)
+        Me.Label8.TabIndex = 18
+        Me.Label8.Text = "町名、番地"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtBanti
+        '
+        Me.txtBanti.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtBanti.Location = New System.Drawing.Point(126, 197)
+        Me.txtBanti.MaxLength = 30
+        Me.txtBanti.Name = "txtBanti"
+        Me.txtBanti.ReadOnly = True
+        Me.txtBanti.Size = New System.Drawing.Size(450, 20)
+        Me.txtBanti.TabIndex = 19
+        '
+        'Label9
+        '
+        Me.Label9.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label9.Location = New System.Drawing.Point(17, 216)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(110, 20)
+        Me.Label9.TabIndex = 20
+        Me.Label9.Text = "ビル名"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtBuilding
+        '
+        Me.txtBuilding.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtBuilding.Location = New System.Drawing.Point(126, 216)
+        Me.txtBuilding.MaxLength = 30
+        Me.txtBuilding.Name = "txtBuilding"
+        Me.txtBuilding.ReadOnly = True
+        Me.txtBuilding.Size = New System.Drawing.Size(450, 20)
+        Me.txtBuilding.TabIndex = 21
+        '
+        'Label10
+        '
+        Me.Label10.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label10.Location = New System.Drawing.Point(17, 239)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(110, 20)
+        Me.Label10.TabIndex = 22
+        Me.Label10.Text = "電話"
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtTel
+        '
+        Me.txtTel.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtTel.Location = New System.Drawing.Point(126, 239)
+        Me.txtTel.MaxLength = 15
+        Me.txtTel.Name = "txtTel"
+        Me.txtTel.ReadOnly = True
+        Me.txtTel.Size = New System.Drawing.Size(120, 20)
+        Me.txtTel.TabIndex = 23
+        Me.txtTel.Text = "999999999999999"
+        '
+        'Label11
+        '
+        Me.Label11.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label11.Location = New System.Drawing.Point(17, 258)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(110, 20)
+        Me.Label11.TabIndex = 24
+        Me.Label11.Text = "FAX"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtFax
+        '
+        Me.txtFax.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtFax.Location = New System.Drawing.Point(126, 258)
+        Me.txtFax.MaxLength = 15
+        Me.txtFax.Name = "txtFax"
+        Me.txtFax.ReadOnly = True
+        Me.txtFax.Size = New System.Drawing.Size(120, 20)
+        Me.txtFax.TabIndex = 25
+        '
+        'Label12
+        '
+        Me.Label12.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label12.Location = New System.Drawing.Point(17, 281)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(110, 20)
+        Me.Label12.TabIndex = 26
+        Me.Label12.Text = "締日"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label13
+        '
+        Me.Label13.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label13.Location = New System.Drawing.Point(17, 300)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(110, 20)
+        Me.Label13.TabIndex = 28
+        Me.Label13.Text = "決済日"
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cbOwnCompanyFlag
+        '
+        Me.cbOwnCompanyFlag.AutoSize = True
+        Me.cbOwnCompanyFlag.Enabled = False
+        Me.cbOwnCompanyFlag.Location = New System.Drawing.Point(179, 102)
+        Me.cbOwnCompanyFlag.Name = "cbOwnCompanyFlag"
+        Me.cbOwnCompanyFlag.Size = New System.Drawing.Size(15, 14)
+        Me.cbOwnCompanyFlag.TabIndex = 7
+        Me.cbOwnCompanyFlag.UseVisualStyleBackColor = True
+        '
+        'txtPaymentDay
+        '
+        Me.txtPaymentDay.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtPaymentDay.Location = New System.Drawing.Point(126, 300)
+        Me.txtPaymentDay.MaxLength = 20
+        Me.txtPaymentDay.Name = "txtPaymentDay"
+        Me.txtPaymentDay.ReadOnly = True
+        Me.txtPaymentDay.Size = New System.Drawing.Size(300, 20)
+        Me.txtPaymentDay.TabIndex = 29
+        '
+        'txtClosingDay
+        '
+        Me.txtClosingDay.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtClosingDay.Location = New System.Drawing.Point(126, 281)
+        Me.txtClosingDay.MaxLength = 20
+        Me.txtClosingDay.Name = "txtClosingDay"
+        Me.txtClosingDay.ReadOnly = True
+        Me.txtClosingDay.Size = New System.Drawing.Size(300, 20)
+        Me.txtClosingDay.TabIndex = 27
+        '
+        'cbDeleteFlag
+        '
+        Me.cbDeleteFlag.AutoSize = True
+        Me.cbDeleteFlag.Enabled = False
+        Me.cbDeleteFlag.Location = New System.Drawing.Point(143, 407)
+        Me.cbDeleteFlag.Name = "cbDeleteFlag"
+        Me.cbDeleteFlag.Size = New System.Drawing.Size(15, 14)
+        Me.cbDeleteFlag.TabIndex = 35
+        Me.cbDeleteFlag.TabStop = False
+        Me.cbDeleteFlag.UseVisualStyleBackColor = True
+        '
+        'Label22
+        '
+        Me.Label22.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label22.Location = New System.Drawing.Point(17, 404)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(110, 19)
+        Me.Label22.TabIndex = 34
+        Me.Label22.Text = "削除"
+        Me.Label22.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtZipCode2
+        '
+        Me.txtZipCode2.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtZipCode2.Location = New System.Drawing.Point(171, 140)
+        Me.txtZipCode2.MaxLength = 4
+        Me.txtZipCode2.Name = "txtZipCode2"
+        Me.txtZipCode2.ReadOnly = True
+        Me.txtZipCode2.Size = New System.Drawing.Size(35, 20)
+        Me.txtZipCode2.TabIndex = 13
+        Me.txtZipCode2.Text = "9999"
+        '
+        'Label25
+        '
+        Me.Label25.AutoSize = True
+        Me.Label25.Location = New System.Drawing.Point(157, 143)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(14, 13)
+        Me.Label25.TabIndex = 12
+        Me.Label25.Text = "-"
+        '
+        'txtZipCode1
+        '
+        Me.txtZipCode1.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtZipCode1.Location = New System.Drawing.Point(126, 140)
+        Me.txtZipCode1.MaxLength = 3
+        Me.txtZipCode1.Name = "txtZipCode1"
+        Me.txtZipCode1.ReadOnly = True
+        Me.txtZipCode1.Size = New System.Drawing.Size(30, 20)
+        Me.txtZipCode1.TabIndex = 11
+        Me.txtZipCode1.Text = "999"
+        '
+        'Label14
+        '
+        Me.Label14.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label14.Location = New System.Drawing.Point(17, 343)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(110, 54)
+        Me.Label14.TabIndex = 32
+        Me.Label14.Text = "備考"
+        Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtNote
+        '
+        Me.txtNote.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtNote.Location = New System.Drawing.Point(126, 343)
+        Me.txtNote.MaxLength = 50
+        Me.txtNote.Multiline = True
+        Me.txtNote.Name = "txtNote"
+        Me.txtNote.ReadOnly = True
+        Me.txtNote.Size = New System.Drawing.Size(450, 54)
+        Me.txtNote.TabIndex = 33
+        Me.txtNote.Text = "あいうえおあいうえおあいうえおあいうえおあいうえおあいうえおあいうえおあいうえおあいうえお" & _
+            "あいうえお"
+        '
+        'Label15
+        '
+        Me.Label15.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label15.Location = New System.Drawing.Point(17, 117)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(146, 20)
+        Me.Label15.TabIndex = 8
+        Me.Label15.Text = "取引先検索時に表示"
+        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cbPartnerCompanyFlag
+        '
+        Me.cbPartnerCompanyFlag.AutoSize = True
+        Me.cbPartnerCompanyFlag.Location = New System.Drawing.Point(179, 121)
+        Me.cbPartnerCompanyFlag.Name = "cbPartnerCompanyFlag"
+        Me.cbPartnerCompanyFlag.Size = New System.Drawing.Size(15, 14)
+        Me.cbPartnerCompanyFlag.TabIndex = 9
+        Me.cbPartnerCompanyFlag.UseVisualStyleBackColor = True
+        '
+        'Label16
+        '
+        Me.Label16.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label16.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label16.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label16.Location = New System.Drawing.Point(17, 319)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(110, 20)
+        Me.Label16.TabIndex = 30
+        Me.Label16.Text = "請求書到着期限"
+        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtExpirationDay
+        '
+        Me.txtExpirationDay.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txtExpirationDay.Location = New System.Drawing.Point(126, 319)
+        Me.txtExpirationDay.MaxLength = 20
+        Me.txtExpirationDay.Name = "txtExpirationDay"
+        Me.txtExpirationDay.ReadOnly = True
+        Me.txtExpirationDay.Size = New System.Drawing.Size(300, 20)
+        Me.txtExpirationDay.TabIndex = 31
+        '
+        'frmCustomerRefer
+        '
+        Me.ClientSize = New System.Drawing.Size(862, 445)
+        Me.Controls.Add(Me.Label16)
+        Me.Controls.Add(Me.txtExpirationDay)
+        Me.Controls.Add(Me.Label15)
+        Me.Controls.Add(Me.cbPartnerCompanyFlag)
+        Me.Controls.Add(Me.Label14)
+        Me.Controls.Add(Me.txtNote)
+        Me.Controls.Add(Me.cbDeleteFlag)
+        Me.Controls.Add(Me.Label22)
+        Me.Controls.Add(Me.cbOwnCompanyFlag)
+        Me.Controls.Add(Me.Label13)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.txtFax)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.txtTel)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.txtBuilding)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.txtBanti)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.txtSikutyoson)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.txtTodofuken)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.txtZipCode2)
+        Me.Controls.Add(Me.Label25)
+        Me.Controls.Add(Me.txtZipCode1)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtNameKana)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtNameKanji)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtCode)
+        Me.Controls.Add(Me.txtPaymentDay)
+        Me.Controls.Add(Me.txtClosingDay)
+        Me.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.Name = "frmCustomerRefer"
+        Me.Text = "自社、取引先照会"
+        Me.Controls.SetChildIndex(Me.txtClosingDay, 0)
+        Me.Controls.SetChildIndex(Me.txtPaymentDay, 0)
+        Me.Controls.SetChildIndex(Me.txtCode, 0)
+        Me.Controls.SetChildIndex(Me.Label1, 0)
+        Me.Controls.SetChildIndex(Me.txtNameKanji, 0)
+        Me.Controls.SetChildIndex(Me.Label2, 0)
+        Me.Controls.SetChildIndex(Me.txtNameKana, 0)
+        Me.Controls.SetChildIndex(Me.Label3, 0)
+        Me.Controls.SetChildIndex(Me.Label4, 0)
+        Me.Controls.SetChildIndex(Me.txtZipCode1, 0)
+        Me.Controls.SetChildIndex(Me.Label25, 0)
+        Me.Controls.SetChildIndex(Me.txtZipCode2, 0)
+        Me.Controls.SetChildIndex(Me.Label5, 0)
+        Me.Controls.SetChildIndex(Me.txtTodofuken, 0)
+        Me.Controls.SetChildIndex(Me.Label6, 0)
+        Me.Controls.SetChildIndex(Me.txtSikutyoson, 0)
+        Me.Controls.SetChildIndex(Me.Label7, 0)
+        Me.Controls.SetChildIndex(Me.txtBanti, 0)
+        Me.Controls.SetChildIndex(Me.Label8, 0)
+        Me.Controls.SetChildIndex(Me.txtBuilding, 0)
+        Me.Controls.SetChildIndex(Me.Label9, 0)
+        Me.Controls.SetChildIndex(Me.txtTel, 0)
+        Me.Controls.SetChildIndex(Me.Label10, 0)
+        Me.Controls.SetChildIndex(Me.txtFax, 0)
+        Me.Controls.SetChildIndex(Me.Label11, 0)
+        Me.Controls.SetChildIndex(Me.Label12, 0)
+        Me.Controls.SetChildIndex(Me.Label13, 0)
+        Me.Controls.SetChildIndex(Me.cbOwnCompanyFlag, 0)
+        Me.Controls.SetChildIndex(Me.Label22, 0)
+        Me.Controls.SetChildIndex(Me.cbDeleteFlag, 0)
+        Me.Controls.SetChildIndex(Me.btnBack, 0)
+        Me.Controls.SetChildIndex(Me.txtNote, 0)
+        Me.Controls.SetChildIndex(Me.Label14, 0)
+        Me.Controls.SetChildIndex(Me.cbPartnerCompanyFlag, 0)
+        Me.Controls.SetChildIndex(Me.Label15, 0)
+        Me.Controls.SetChildIndex(Me.txtExpirationDay, 0)
+        Me.Controls.SetChildIndex(Me.Label16, 0)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtNameKanji As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtNameKana As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtTodofuken As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtSikutyoson As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtBanti As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtBuilding As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtTel As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtFax As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cbOwnCompanyFlag As System.Windows.Forms.CheckBox
+    Friend WithEvents txtPaymentDay As System.Windows.Forms.TextBox
+    Friend WithEvents txtClosingDay As System.Windows.Forms.TextBox
+    Friend WithEvents cbDeleteFlag As System.Windows.Forms.CheckBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtZipCode2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtZipCode1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtNote As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cbPartnerCompanyFlag As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtExpirationDay As System.Windows.Forms.TextBox
+End Class
