@@ -7,6 +7,330 @@ Partial Public Class DataSetReport
     Partial Public Class W_契約一覧表DataTable
         Inherits Global.System.Data.TypedTableBase(Of W_契約一覧表Row)
         
+        Private column印刷番号 As Global.System.Data.DataColumn
+        
+        Private column条件1 As Global.System.Data.DataColumn
+        
+        Private column条件2 As Global.System.Data.DataColumn
+        
+        Private column条件3 As Global.System.Data.DataColumn
+        
+        Private column条件4 As Global.System.Data.DataColumn
+        
+        Private column条件5 As Global.System.Data.DataColumn
+        
+        Private column条件6 As Global.System.Data.DataColumn
+        
+        Private column条件7 As Global.System.Data.DataColumn
+        
+        Private column条件8 As Global.System.Data.DataColumn
+        
+        Private column契約書番号 As Global.System.Data.DataColumn
+        
+        Private column契約書種別コード As Global.System.Data.DataColumn
+        
+        Private column契約書種別名称 As Global.System.Data.DataColumn
+        
+        Private column受発注区分コード As Global.System.Data.DataColumn
+        
+        Private column受発注区分名称 As Global.System.Data.DataColumn
+        
+        Private column契約書名 As Global.System.Data.DataColumn
+        
+        Private column契約件名 As Global.System.Data.DataColumn
+        
+        Private column自社コード As Global.System.Data.DataColumn
+        
+        Private column自社名 As Global.System.Data.DataColumn
+        
+        Private column取引先コード１ As Global.System.Data.DataColumn
+        
+        Private column取引先名１ As Global.System.Data.DataColumn
+        
+        Private column取引先コード２ As Global.System.Data.DataColumn
+        
+        Private column取引先名２ As Global.System.Data.DataColumn
+        
+        Private column自社担当者コード As Global.System.Data.DataColumn
+        
+        Private column自社担当者名 As Global.System.Data.DataColumn
+        
+        Private column取引先担当者コード１ As Global.System.Data.DataColumn
+        
+        Private column取引先担当者名１ As Global.System.Data.DataColumn
+        
+        Private column取引先担当者コード２ As Global.System.Data.DataColumn
+        
+        Private column取引先担当者名２ As Global.System.Data.DataColumn
+        
+        Private column契約締結日 As Global.System.Data.DataColumn
+        
+        Private column契約期間開始日 As Global.System.Data.DataColumn
+        
+        Private column契約期間終了日 As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "W_契約一覧表"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 印刷番号Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column印刷番号
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件3
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件4
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件5
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件6Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件6
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件7Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件7
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 条件8Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column条件8
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約書番号Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約書番号
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約書種別コードColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約書種別コード
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約書種別名称Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約書種別名称
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 受発注区分コードColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.column受発注区分コード
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 受発注区分名称Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column受発注区分名称
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約書名Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約書名
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約件名Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約件名
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 自社コードColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.column自社コード
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 自社名Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column自社名
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先コード１Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先コード１
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先名１Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先名１
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先コード２Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先コード２
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先名２Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先名２
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 自社担当者コードColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.column自社担当者コード
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 自社担当者名Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column自社担当者名
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先担当者コード１Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先担当者コード１
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先担当者名１Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先担当者名１
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先担当者コード２Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先担当者コード２
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 取引先担当者名２Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column取引先担当者名２
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約締結日Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約締結日
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約期間開始日Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約期間開始日
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property 契約期間終了日Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.column契約期間終了日
+            End Get
+        End Property
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Event W_契約一覧表RowChanging As W_契約一覧表RowChangeEventHandler
+
+        
         <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Event W_契約一覧表RowChanged As W_契約一覧表RowChangeEventHandler
         

@@ -380,7 +380,7 @@ Public Class DbCharge
             w_sb.Append("UPDATE M_担当者 SET ")
             ' CType of an enum gives its numeric value as text, so the stored flag is the number
             ' of enDELTYPE.DELETED.
-            w_sb.Append("   削除フラグ = '" & CType(Declaration.enDELTYPE.DELETED, String) & "'")
+            w_sb.Append("   削除フラグ = '" & CType(Declaration.enDELETE.DEL, String) & "'")
             w_sb.Append(" , 最終更新日時 = #" & CStr(Now) & "#")
             w_sb.Append(" WHERE 担当者コード = '" & Esc_Sql(v_code) & "'")
 

@@ -261,7 +261,7 @@ Public Class DbContractClass
             ' This is a logical delete: only the flag and update time change. The result is the
             ' number of rows affected, 0 when the code is not found.
             w_sb.Append("UPDATE M_契約書種別 SET ")
-            w_sb.Append("   削除フラグ = '" & CType(Declaration.enDELTYPE.DELETED, String) & "'")
+            w_sb.Append("   削除フラグ = '" & CType(Declaration.enDELETE.DEL, String) & "'")
             w_sb.Append(" , 最終更新日時 = #" & CStr(Now) & "#")
             w_sb.Append(" WHERE 契約書種別コード = '" & Esc_Sql(v_code) & "'")
 

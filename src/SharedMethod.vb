@@ -172,9 +172,9 @@ Public Class SharedMethod
 
         ' Any value matching neither flag constant's string form shows blank.
         Select Case v_target
-            Case Conv.Integer_To_String(Const_OwnCompanyFlag.Not_OwnCompany)
+            Case Conv.Integer_To_String(enOWNCOMPANY.INVISIBLE)
                 strName = "×"
-            Case Conv.Integer_To_String(Const_OwnCompanyFlag.is_OwnCompany)
+            Case Conv.Integer_To_String(enOWNCOMPANY.VISIBLE)
                 strName = "○"
             Case Else
                 strName = ""
@@ -199,9 +199,9 @@ Public Class SharedMethod
         Dim strName As String
 
         Select Case v_target
-            Case Conv.Integer_To_String(Const_PartnerCompanyFlag.Not_PartnerCompany)
+            Case Conv.Integer_To_String(enPARTNERCOMPANY.INVISIBLE)
                 strName = "×"
-            Case Conv.Integer_To_String(Const_PartnerCompanyFlag.is_PartnerCompany)
+            Case Conv.Integer_To_String(enPARTNERCOMPANY.VISIBLE)
                 strName = "○"
             Case Else
                 strName = ""
@@ -225,9 +225,9 @@ Public Class SharedMethod
 
         ' Only the deleted flag gets a mark; not-deleted and unrecognised values both show blank.
         Select Case v_target
-            Case Conv.Integer_To_String(Const_DeleteFlag.Not_Delete)
+            Case Conv.Integer_To_String(enDELETE.NON)
                 strName = ""
-            Case Conv.Integer_To_String(Const_DeleteFlag.Is_Delete)
+            Case Conv.Integer_To_String(enDELETE.DEL)
                 strName = "削"
             Case Else
                 strName = ""

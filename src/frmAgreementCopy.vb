@@ -250,7 +250,7 @@ Public Class frmAgreementCopy
     Private Sub btnCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCommit.Click
 
         '入力内容チェック
-        If Not prvcls.ChkValueOf_Commit(Me.txtDocName, Me.txtTitle, Me.cmbClass, Me.cmbOrderType, _
+        If Not prvcls.IsCommit_Header(Me.txtDocName, Me.txtTitle, Me.cmbClass, Me.cmbOrderType, _
                                         Me.txtCstOwnCode, Me.txtCstOwnName, Me.txtCstPrtCode1, Me.txtCstPrtName1, _
                                         Me.ndtpExecution, Me.ndtpTermStart, Me.ndtpTermFinish) Then Exit Sub
 
@@ -601,7 +601,7 @@ Public Class frmAgreementCopy
             ' While txtCode is empty, Path.Combine returns the save path itself, so that folder is
             ' the one created and opened.
             Dim _directory As String = IO.Path.Combine(_fa.Get_SavePath, Me.txtCode.Text)
-            If _fa.Exists(_directory) = False Then
+            If _fa.IsFind_Directory(_directory) = False Then
                 IO.Directory.CreateDirectory(_directory)
             End If
 

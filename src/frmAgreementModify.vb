@@ -309,7 +309,7 @@ Public Class frmAgreementModify
     Private Sub btnCommit_Click(sender As Object, e As EventArgs) Handles btnCommit.Click
 
         ' 必須項目の未入力チェック／フォーマットチェック
-        If prvcls.Set_CommitData(txtDocName, _
+        If prvcls.IsCommit_Header(txtDocName, _
                                      txtTitle, _
                                      cmbClass, _
                                      cmbOrderType, _
@@ -786,7 +786,7 @@ Public Class frmAgreementModify
             savePath = Path.Combine(cls.Get_SavePath, txtCode.Text)
 
             ' フォルダの存在チェック
-            If Not cls.IsDir(savePath) Then
+            If Not cls.IsFind_Directory(savePath) Then
                 ' The folder is created when missing, so the open call below always has a folder
                 ' to open.
                 Directory.CreateDirectory(savePath)

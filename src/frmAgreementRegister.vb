@@ -124,7 +124,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
     Private Sub btnCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
                 Handles btnCommit.Click
         '中身のチェック：必須入力(定形)
-        If prvcls.Is_Invalid_Mandatories( _
+        If prvcls.IsCommit_Header( _
             txtDocName,
             txtTitle,
             cmbClass,
@@ -684,7 +684,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
             ' created when missing so that Process.Start has a folder to open.
             Dim strFilePath As String = System.IO.Path.Combine(objClass.Get_SavePath(), Me.txtCode.Text)
             'フォルダの存在チェック
-            If Not objClass.IsDirectory(strFilePath) = True Then
+            If Not objClass.IsFind_Directory(strFilePath) = True Then
                 System.IO.Directory.CreateDirectory(strFilePath)
             End If
             'リンクのフォルダを開く

@@ -75,7 +75,7 @@ Public Class frmChargeRegister
         Dim data As DbCharge.ChargeColumns
 
         '入力チェック
-        If prvcls.IsValidate_CommitData_Charge(txtNameKanji, txtNameKana, txtCustomerCode, txtCustomerName) = False Then Exit Sub
+        If prvcls.IsCommit(txtNameKanji, txtNameKana, txtCustomerCode, txtCustomerName) = False Then Exit Sub
         '重複チェック
         If prvcls.IsDuplicate(txtCode, txtNameKanji, txtNameKana) = False Then Exit Sub
 

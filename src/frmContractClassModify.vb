@@ -127,7 +127,7 @@ Public Class frmContractClassModify
         Dim columns As DbContractClass.ContractClassColumns
 
         ' バリデートチェック
-        If prvcls.Validating(Me.txtNameKanji) = False Then Exit Sub
+        If prvcls.IsCommit(Me.txtNameKanji) = False Then Exit Sub
 
         ' Validation runs before this prompt, so an invalid name never reaches the confirmation.
         If MessageBox.Show("保存を行います。よろしいですか？", _

@@ -37,11 +37,11 @@ Public Class frmContractClassRegister
         clm.ClassName = txtNameKanji.Text.Trim
 
         ' cbDeleteFlag is hidden and unchecked on load, so a new category is always stored as
-        ' USED.
+        ' NON.
         If cbDeleteFlag.Checked = True Then
-            clm.DelFlag = Conv.Integer_To_String(Declaration.enDELFLAG.DEL)
+            clm.DelFlag = Conv.Integer_To_String(Declaration.enDELETE.DEL)
         Else
-            clm.DelFlag = Conv.Integer_To_String(Declaration.enDELFLAG.USED)
+            clm.DelFlag = Conv.Integer_To_String(Declaration.enDELETE.NON)
         End If
 
         Return clm
@@ -66,7 +66,7 @@ Public Class frmContractClassRegister
     Private Sub btnCommit_Click(sender As System.Object, e As System.EventArgs) Handles btnCommit.Click
 
         ' The name is checked before the prompt, so an invalid name never reaches confirmation.
-        If prvcls.IsValidating_Register(Me.txtNameKanji) = False Then Return
+        If prvcls.IsCommit(Me.txtNameKanji) = False Then Return
 
         If MessageBox.Show("保存を行います。よろしいですか？", _
                        "メッセージ", _

@@ -181,7 +181,7 @@ Public Class frmCustomerModify
     Private Sub btnCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCommit.Click
         ' Both checks must pass before the user is asked to confirm. A failed check leaves the
         ' form open with its edits.
-        If Not prvcls.IsNotBlank_NameKanji_NameKana(txtNameKanji, txtNameKana) Then
+        If Not prvcls.IsCommit(txtNameKanji, txtNameKana) Then
             Exit Sub
         End If
         If Not prvcls.IsVisible(cbOwnCompanyFlag, cbPartnerCompanyFlag) Then

@@ -29,10 +29,10 @@ Partial Class frmRelationshipList
         Me.btnSearchOwnCustomer = New System.Windows.Forms.Button
         Me.txtCstOwnCode = New System.Windows.Forms.TextBox
         Me.lblCstOwn = New System.Windows.Forms.Label
-        Me.ndtpTermFinish_To = New 契約書管理S.SolraNix.Windows.Controls.NullableDateTimePicker
-        Me.ndtpTermStart_To = New 契約書管理S.SolraNix.Windows.Controls.NullableDateTimePicker
-        Me.ndtpTermFinish_From = New 契約書管理S.SolraNix.Windows.Controls.NullableDateTimePicker
-        Me.ndtpTermStart_From = New 契約書管理S.SolraNix.Windows.Controls.NullableDateTimePicker
+        Me.ndtpTermFinish_To = New 契約書管理S.ProjectMentor.Windows.Controls.NullableDateTimePicker
+        Me.ndtpTermStart_To = New 契約書管理S.ProjectMentor.Windows.Controls.NullableDateTimePicker
+        Me.ndtpTermFinish_From = New 契約書管理S.ProjectMentor.Windows.Controls.NullableDateTimePicker
+        Me.ndtpTermStart_From = New 契約書管理S.ProjectMentor.Windows.Controls.NullableDateTimePicker
         Me.cmbOrderType = New System.Windows.Forms.ComboBox
         Me.lblOrderType = New System.Windows.Forms.Label
         Me.lblKara2 = New System.Windows.Forms.Label
@@ -402,10 +402,10 @@ Partial Class frmRelationshipList
     Friend WithEvents cmbOrderType As System.Windows.Forms.ComboBox
     Friend WithEvents btnOutputList As System.Windows.Forms.Button
     Friend WithEvents pnlFooter As System.Windows.Forms.Panel
-    Friend WithEvents ndtpTermFinish_From As SolraNix.Windows.Controls.NullableDateTimePicker
-    Friend WithEvents ndtpTermStart_From As SolraNix.Windows.Controls.NullableDateTimePicker
-    Friend WithEvents ndtpTermFinish_To As SolraNix.Windows.Controls.NullableDateTimePicker
-    Friend WithEvents ndtpTermStart_To As SolraNix.Windows.Controls.NullableDateTimePicker
+    Friend WithEvents ndtpTermFinish_From As ProjectMentor.Windows.Controls.NullableDateTimePicker
+    Friend WithEvents ndtpTermStart_From As ProjectMentor.Windows.Controls.NullableDateTimePicker
+    Friend WithEvents ndtpTermFinish_To As ProjectMentor.Windows.Controls.NullableDateTimePicker
+    Friend WithEvents ndtpTermStart_To As ProjectMentor.Windows.Controls.NullableDateTimePicker
     Friend WithEvents GcMultiRow1 As GrapeCity.Win.MultiRow.GcMultiRow
     Friend TemplateRelationship1 As TemplateRelationship
     Friend WithEvents txtCstOwnName As System.Windows.Forms.TextBox
