@@ -1,0 +1,20 @@
+Imports Mono.Data.Sqlite
+
+''' <summary>テスト用データベース（App.config の DbPath）を schema.sql から作り直す</summary>
+Public Module TestDb
+
+    Public Sub Reset()
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Dim path As String = Configuration.ConfigurationManager.AppSettings("DbPath")
+        SqliteConnection.ClearAllPools()
+        If IO.File.Exists(path) Then IO.File.Delete(path)
+        Using cn As New SqliteConnection("Data Source=" & path & ";Version=3")
+            cn.Open()
+            Using cmd = cn.CreateCommand
+                cmd.CommandText = IO.File.ReadAllText("schema.sql")
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+End Module

@@ -1,0 +1,154 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' 利用者の代わりに画面を操作するヘルパー。画面は専用の UI スレッドで動き、テストはボタンに
+''' 本物のマウス入力（メッセージ）を送って押し、画面が答えるのを待つ。表示されたメッセージボックスと
+''' ファイル保存ダイアログには UI スレッドのタイマーが答える。
+''' </summary>
+Public Module Ui
+
+    Private _host As Control
+    Private ReadOnly _answers As New Queue(Of DialogResult)
+    Private ReadOnly _messages As New List(Of String)
+    ''' <summary>次のファイル保存ダイアログで選ぶファイル</summary>
+    Public SaveFileName As String = ""
+
+    ''' <summary>テストの本体を実行する。終わったら開いた画面を閉じる。</summary>
+    Public Sub Run(ByVal body As Action)
+        If _host Is Nothing Then Start()
+        [Do](Sub()
+                 _messages.Clear()
+                 _answers.Clear()
+             End Sub)
+        Try
+            body()
+        Finally
+            [Do](Sub()
+                     ' メニューを閉じるとアプリケーションが終わるので、メニューは隠すだけにする
+                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                         If TypeOf f Is frmMenu Then
+                             f.Hide()
+                         ElseIf f IsNot _host Then
+                             f.Dispose()
+                         End If
+                     Next
+                 End Sub)
+        End Try
+    End Sub
+
+    ''' <summary>メニューを開く（プログラムの開始と同じ画面）</summary>
+    Public Function Start_Menu() As frmMenu
+        Return [Do](Function()
+                        Dim menu As New frmMenu
+                        menu.Show()
+                        Return menu
+                    End Function)
+    End Function
+
+    ''' <summary>UI スレッドで実行する</summary>
+    Public Sub [Do](ByVal action As Action)
+        _host.Invoke(action)
+    End Sub
+
+    Public Function [Do](Of T)(ByVal func As Func(Of T)) As T
+        Return CType(_host.Invoke(func), T)
+    End Function
+
+    ''' <summary>次に表示されるメッセージボックスへの答え（無ければ Yes / OK）</summary>
+    Public Sub Answer(ByVal ParamArray results As DialogResult())
+        [Do](Sub()
+                 For Each r In results
+                     _answers.Enqueue(r)
+                 Next
+             End Sub)
+    End Sub
+
+    ''' <summary>これまでに表示されたメッセージボックスの本文</summary>
+    Public Function Messages() As List(Of String)
+        Return [Do](Function() _messages.ToList)
+    End Function
+
+    ''' <summary>ボタンを押す（マウスの押下と解放を送る。画面の処理は待たない）</summary>
+    Public Sub Click(ByVal target As Control)
+        [Do](Sub()
+                 Dim post = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Type() {GetType(IntPtr), GetType(Form).Assembly.GetType("System.Windows.Forms.Msg"), GetType(IntPtr), GetType(IntPtr)}, Nothing)
+                 Dim pos As New IntPtr((target.Height \ 2) << 16 Or (target.Width \ 2))
+                 post.Invoke(Nothing, New Object() {target.Handle, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H201), New IntPtr(1), pos})   ' WM_LBUTTONDOWN
+                 post.Invoke(Nothing, New Object() {target.Handle, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H202), IntPtr.Zero, pos})     ' WM_LBUTTONUP
+             End Sub)
+    End Sub
+
+    ''' <summary>型 T の画面が表示されるのを待つ</summary>
+    Public Function WaitFor(Of T As Form)() As T
+        Dim found As T = Nothing
+        WaitUntil(Function()
+                      found = Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible)
+                      Return found IsNot Nothing
+                  End Function, GetType(T).Name & " が表示されません")
+        Return found
+    End Function
+
+    ''' <summary>条件が成り立つのを待つ（条件は UI スレッドで調べる）</summary>
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal what As String = "条件が成り立ちません")
+        Dim limit = Date.Now.AddSeconds(30)
+        Do Until [Do](condition)
+            If Date.Now > limit Then
+                Throw New TimeoutException(what & ": " & [Do](Function() String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name))) & " / " & String.Join(" | ", Messages))
+            End If
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ''' <summary>メッセージボックスが n 個表示されるまで待ち、最後の本文を返す</summary>
+    Public Function WaitMessage(ByVal count As Integer) As String
+        WaitUntil(Function() _messages.Count >= count, "メッセージが表示されません")
+        Return Messages()(count - 1)
+    End Function
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                _host = New Form With {.ShowInTaskbar = False}
+                                Dim h = _host.Handle
+                                Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+                                AddHandler timer.Tick, AddressOf Answer_Dialogs
+                                timer.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Answer_Dialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If Not f.Visible Then Continue For
+            Dim typeName As String = f.GetType.FullName
+            If typeName.EndsWith("MessageBoxForm") Then
+                ' Mono のメッセージボックス：本文を記録し、ボタン（Yes/OK が先頭、No が 2 番目）を押す
+                _messages.Add(CStr(Field(f, "msgbox_text")))
+                Dim result As DialogResult = If(_answers.Count > 0, _answers.Dequeue, DialogResult.Yes)
+                CType(Field(f, "buttons"), Button())(If(result = DialogResult.No, 1, 0)).PerformClick()
+            ElseIf typeName.EndsWith("DialogForm") Then
+                ' Mono のファイルダイアログ：ファイル名を入れて保存ボタンを押す
+                Dim dialog As Object = Field(f, "owner")
+                CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = SaveFileName
+                CType(Field(dialog, "openSaveButton"), Button).PerformClick()
+            End If
+        Next
+    End Sub
+
+    Private Function Field(ByVal target As Object, ByVal name As String) As Object
+        Dim t As Type = target.GetType
+        Do While t IsNot Nothing
+            Dim fi = t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
+            If fi IsNot Nothing Then Return fi.GetValue(target)
+            t = t.BaseType
+        Loop
+        Return Nothing
+    End Function
+
+End Module
