@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# 新しいマシンに足りないもの（Mono、Mono の SQLite、Xvfb、sqlite3、日本語フォント）を入れる
+set -euo pipefail
+need=()
+command -v mono >/dev/null || need+=(mono-complete)
+[ -f /usr/lib/mono/4.5/Mono.Data.Sqlite.dll ] || need+=(libmono-sqlite4.0-cil)
+command -v xvfb-run >/dev/null || need+=(xvfb xauth)
+command -v sqlite3 >/dev/null || need+=(sqlite3)
+fc-list 2>/dev/null | grep -qi "IPAGothic" || need+=(fonts-ipafont-gothic)
+if [ ${#need[@]} -gt 0 ]; then
+    apt-get update
+    DEBIAN_FRONTEND=noninteractive apt-get install -y "${need[@]}"
+fi
