@@ -1,6 +1,9 @@
 Imports System.Reflection
 Imports System.Threading
 
+' 画面は一つの UI スレッドで動くので、テストは一つずつ実行する
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' 利用者の代わりに画面を操作するヘルパー。画面は専用の UI スレッドで動き、テストはボタンに
 ''' 本物のマウス入力（メッセージ）を送って押し、画面が答えるのを待つ。表示されたメッセージボックスと
