@@ -74,11 +74,25 @@ Public Module Ui
 
     ''' <summary>ボタンを押す（マウスの押下と解放を送る。画面の処理は待たない）</summary>
     Public Sub Click(ByVal target As Control)
+        Dim w = [Do](Function() target.Width \ 2)
+        Dim h = [Do](Function() target.Height \ 2)
+        Post(target, &H201, 1, w, h)     ' WM_LBUTTONDOWN
+        Post(target, &H202, 0, w, h)     ' WM_LBUTTONUP
+    End Sub
+
+    ''' <summary>一覧の最初の項目をダブルクリックする（Mono の ListView は項目を描く内部のコントロールへ送る）</summary>
+    Public Sub DoubleClick(ByVal target As ListView)
+        Dim inner As Control = [Do](Function() CType(Field(target, "item_control"), Control))
+        Dim pos = [Do](Function() target.Items(0).Bounds.Location)
+        For Each msg In {&H201, &H202, &H203, &H202}     ' 押下、解放、ダブルクリック、解放
+            Post(inner, msg, If(msg = &H202, 0, 1), pos.X + 5, pos.Y + 5)
+        Next
+    End Sub
+
+    Private Sub Post(ByVal target As Control, ByVal msg As Integer, ByVal wParam As Integer, ByVal x As Integer, ByVal y As Integer)
         [Do](Sub()
                  Dim post = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Type() {GetType(IntPtr), GetType(Form).Assembly.GetType("System.Windows.Forms.Msg"), GetType(IntPtr), GetType(IntPtr)}, Nothing)
-                 Dim pos As New IntPtr((target.Height \ 2) << 16 Or (target.Width \ 2))
-                 post.Invoke(Nothing, New Object() {target.Handle, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H201), New IntPtr(1), pos})   ' WM_LBUTTONDOWN
-                 post.Invoke(Nothing, New Object() {target.Handle, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H202), IntPtr.Zero, pos})     ' WM_LBUTTONUP
+                 post.Invoke(Nothing, New Object() {target.Handle, [Enum].ToObject(post.GetParameters()(1).ParameterType, msg), New IntPtr(wParam), New IntPtr(y << 16 Or x)})
              End Sub)
     End Sub
 
@@ -108,6 +122,11 @@ Public Module Ui
         WaitUntil(Function() _messages.Count >= count, "メッセージが表示されません")
         Return Messages()(count - 1)
     End Function
+
+    ''' <summary>その本文のメッセージボックスが表示されるまで待つ</summary>
+    Public Sub WaitMessage(ByVal text As String)
+        WaitUntil(Function() _messages.Contains(text), "「" & text & "」が表示されません")
+    End Sub
 
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
