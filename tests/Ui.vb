@@ -19,7 +19,7 @@ Public Module Ui
 
     ''' <summary>テストの本体を実行する。終わったら開いた画面を閉じる。</summary>
     Public Sub Run(ByVal body As Action)
-        If _host Is Nothing Then Start()
+        If _host Is Nothing Then Start_Host()
         [Do](Sub()
                  _messages.Clear()
                  _answers.Clear()
@@ -58,6 +58,11 @@ Public Module Ui
         Return CType(_host.Invoke(func), T)
     End Function
 
+    ''' <summary>UI スレッドで実行し、終わるのを待たない（モーダルの画面を開く操作に使う）</summary>
+    Public Sub Start(ByVal action As Action)
+        _host.BeginInvoke(action)
+    End Sub
+
     ''' <summary>次に表示されるメッセージボックスへの答え（無ければ Yes / OK）</summary>
     Public Sub Answer(ByVal ParamArray results As DialogResult())
         [Do](Sub()
@@ -78,6 +83,14 @@ Public Module Ui
         Dim h = [Do](Function() target.Height \ 2)
         Post(target, &H201, 1, w, h)     ' WM_LBUTTONDOWN
         Post(target, &H202, 0, w, h)     ' WM_LBUTTONUP
+    End Sub
+
+    ''' <summary>関連契約の一覧（GcMultiRow の代替）で、行のボタンのセルを押す</summary>
+    Public Sub ClickCell(ByVal target As GrapeCity.Win.MultiRow.GcMultiRow, ByVal row As Integer, ByVal cellName As String)
+        Dim grid = [Do](Function() CType(target.Controls(0), DataGridView))
+        Dim pos = [Do](Function() grid.GetCellDisplayRectangle(grid.Columns(cellName).Index, row, False))
+        Post(grid, &H201, 1, pos.X + pos.Width \ 2, pos.Y + pos.Height \ 2)
+        Post(grid, &H202, 0, pos.X + pos.Width \ 2, pos.Y + pos.Height \ 2)
     End Sub
 
     ''' <summary>一覧の最初の項目をダブルクリックする（Mono の ListView は項目を描く内部のコントロールへ送る）</summary>
@@ -128,7 +141,7 @@ Public Module Ui
         WaitUntil(Function() _messages.Contains(text), "「" & text & "」が表示されません")
     End Sub
 
-    Private Sub Start()
+    Private Sub Start_Host()
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 _host = New Form With {.ShowInTaskbar = False}
