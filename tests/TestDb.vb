@@ -10,6 +10,7 @@ Public Module TestDb
         If IO.File.Exists(path) Then IO.File.Delete(path)
         Dim zip As String = Configuration.ConfigurationManager.AppSettings("ZipPath")
         IO.Directory.CreateDirectory(zip)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
         For Each f In IO.Directory.GetFiles("zip")
             IO.File.Copy(f, IO.Path.Combine(zip, IO.Path.GetFileName(f)), True)
         Next

@@ -14,6 +14,7 @@ Public Module Ui
     Private _host As Control
     Private ReadOnly _answers As New Queue(Of DialogResult)
     Private ReadOnly _messages As New List(Of String)
+    Private ReadOnly _errors As New List(Of Exception)
     ''' <summary>次のファイル保存ダイアログで選ぶファイル</summary>
     Public SaveFileName As String = ""
 
@@ -23,9 +24,13 @@ Public Module Ui
         [Do](Sub()
                  _messages.Clear()
                  _answers.Clear()
+                 _errors.Clear()
              End Sub)
         Try
             body()
+            ' 画面の処理で捕まえられなかった例外はテストの失敗にする
+            Dim errors = [Do](Function() _errors.ToList)
+            If errors.Count > 0 Then Throw New Exception("画面で例外が発生しました", errors(0))
         Finally
             [Do](Sub()
                      ' メニューを閉じるとアプリケーションが終わるので、メニューは隠すだけにする
@@ -51,11 +56,16 @@ Public Module Ui
 
     ''' <summary>UI スレッドで実行する</summary>
     Public Sub [Do](ByVal action As Action)
-        _host.Invoke(action)
+        [Do](Function()
+                 action()
+                 Return True
+             End Function)
     End Sub
 
     Public Function [Do](Of T)(ByVal func As Func(Of T)) As T
-        Return CType(_host.Invoke(func), T)
+        Dim r = _host.BeginInvoke(func)
+        If Not r.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("UI スレッドが応答しません")
+        Return CType(_host.EndInvoke(r), T)
     End Function
 
     ''' <summary>UI スレッドで実行し、終わるのを待たない（モーダルの画面を開く操作に使う）</summary>
@@ -144,6 +154,12 @@ Public Module Ui
     Private Sub Start_Host()
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
+                                ' Mono は捕まえられなかった例外でアプリケーションを終えるので、記録してテストで報告する。
+                                ' ただし、破棄した画面を Mono が参照し続けて起きるメニューの例外（Mono の不具合）は除く
+                                AddHandler Application.ThreadException, Sub(o, ev)
+                                                                            If TypeOf ev.Exception Is ObjectDisposedException AndAlso ev.Exception.StackTrace.Contains("ToolStripDropDown.OnHandleCreated") Then Return
+                                                                            _errors.Add(ev.Exception)
+                                                                        End Sub
                                 _host = New Form With {.ShowInTaskbar = False}
                                 Dim h = _host.Handle
                                 Dim timer As New Windows.Forms.Timer With {.Interval = 100}

@@ -13,6 +13,11 @@ Namespace Global.System.Data.OleDb
 
         Public Property ConnectionString As String = ""
 
+        ''' <summary>FORMAT 関数は SQLite 全体に一度だけ登録する（接続のたびに登録すると一覧が増え続ける）</summary>
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(JetFormat))
+        End Sub
+
         Friend ReadOnly Property Sqlite As SqliteConnection
             Get
                 Return Me._cn
@@ -27,7 +32,6 @@ Namespace Global.System.Data.OleDb
                 If kv.Length = 2 AndAlso kv(0).Trim.Equals("Data Source", StringComparison.OrdinalIgnoreCase) Then path = kv(1).Trim
             Next
             If Not IO.File.Exists(path) Then Throw New IO.FileNotFoundException("データベースファイルがありません。", path)
-            SqliteFunction.RegisterFunction(GetType(JetFormat))
             Me._cn = New SqliteConnection("Data Source=" & path & ";Version=3")
             Me._cn.Open()
         End Sub
