@@ -210,4 +210,51 @@ Public Class AgreementTests
         Assert.Equal("1", Seed.Last("SELECT 削除フラグ FROM T_契約関連付け"))
     End Sub
 
+    <Fact>
+    Public Sub Register_PicksACustomerAndAPerson_OrRegistersThemFromTheSearchScreens()
+        Seed.Charge("鈴木一郎", "スズキイチロウ", _partner)
+        Ui.Run(Sub()
+                   Dim list = Open_List()
+                   Ui.Click(list.btnRegister)
+                   Dim frm = Ui.WaitFor(Of frmAgreementRegister)()
+                   ' 取引先を検索画面で選ぶ（締日などの取得には「いいえ」）
+                   Ui.Click(frm.btnSearchCustomer1)
+                   Dim customers = Ui.WaitFor(Of frmCustomerSearch)()
+                   Ui.WaitUntil(Function() customers.DataGridView1.RowCount = 1)
+                   Ui.Answer(DialogResult.No)
+                   Ui.Click(customers.btnDecide)
+                   Ui.WaitUntil(Function() frm.txtCstPrtName1.Text = "山田商事")
+                   ' 担当者を検索画面で選ぶ
+                   Ui.Click(frm.btnSearchPartnerContractCharge1)
+                   Dim charges = Ui.WaitFor(Of frmChargeSearch)()
+                   Ui.WaitUntil(Function() charges.DataGridView1.RowCount = 1)
+                   Ui.Click(charges.btnDecide)
+                   Ui.WaitUntil(Function() frm.txtChrPrtAgrName1.Text = "鈴木一郎")
+                   ' 取引先２は検索画面から新しく登録する
+                   Ui.Click(frm.btnSearchCustomer2)
+                   customers = Ui.WaitFor(Of frmCustomerSearch)()
+                   Ui.Click(customers.btnRegister)
+                   Dim reg = Ui.WaitFor(Of frmCustomerRegister)()
+                   Ui.Do(Sub()
+                             reg.txtNameKanji.Text = "川口商店"
+                             reg.txtNameKana.Text = "カワグチショウテン"
+                         End Sub)
+                   Ui.Answer(DialogResult.Yes, DialogResult.OK, DialogResult.No)
+                   Ui.Click(reg.btnCommit)
+                   Ui.WaitUntil(Function() frm.txtCstPrtName2.Text = "川口商店")
+                   ' 担当者２も検索画面から新しく登録する
+                   Ui.Click(frm.btnSearchPartnerContractCharge2)
+                   charges = Ui.WaitFor(Of frmChargeSearch)()
+                   Ui.Click(charges.btnRegister)
+                   Dim regCharge = Ui.WaitFor(Of frmChargeRegister)()
+                   Ui.Do(Sub()
+                             regCharge.txtNameKanji.Text = "佐藤花子"
+                             regCharge.txtNameKana.Text = "サトウハナコ"
+                         End Sub)
+                   Ui.Click(regCharge.btnCommit)
+                   Ui.WaitUntil(Function() frm.txtChrPrtAgrName2.Text = "佐藤花子")
+               End Sub)
+        Assert.Equal("川口商店", Seed.Last("SELECT 取引先名 FROM M_取引先 WHERE 取引先コード = '0003'"))
+    End Sub
+
 End Class

@@ -47,4 +47,19 @@ Public Class ContractClassTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ContractCombos_ShowCodeAndName_AndLeaveOutDeletedClasses()
+        Seed.ContractClass("業務委託")
+        DbContractClass.Delete(Seed.ContractClass("秘密保持"))
+        Ui.Run(Sub()
+                   Dim menu = Ui.Start_Menu()
+                   Ui.Click(menu.btnAgreement)
+                   Dim list = Ui.WaitFor(Of frmAgreementList)()
+                   Ui.Click(list.btnRegister)
+                   Dim frm = Ui.WaitFor(Of frmAgreementRegister)()
+                   Assert.Equal({"01:業務委託"}, Ui.Do(Function() frm.cmbClass.Items.Cast(Of DataRowView).Select(Function(r) r("disp").ToString).ToArray))
+                   Assert.Equal({"01:受注", "02:発注", "03:その他"}, Ui.Do(Function() frm.cmbOrderType.Items.Cast(Of DataRowView).Select(Function(r) r("disp").ToString).ToArray))
+               End Sub)
+    End Sub
+
 End Class

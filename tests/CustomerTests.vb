@@ -70,7 +70,7 @@ Public Class CustomerTests
 
     <Fact>
     Public Sub Search_ByKanaOrKanjiPrefix_WithOrWithoutDeleted()
-        Seed.Customer("山田商事", "ヤマダショウジ")
+        Seed.Customer("山田'&商事", "ヤマダショウジ")
         Seed.Customer("山田工業", "ヤマダコウギョウ", deleted:=True)
         Seed.Customer("川口商店", "カワグチショウテン")
         Ui.Run(Sub()
@@ -78,11 +78,16 @@ Public Class CustomerTests
                    Ui.Do(Sub() list.txtName.Text = "ヤマダ")
                    Ui.Click(list.btnSearch)
                    Ui.WaitUntil(Function() list.DataGridView1.RowCount = 1)
+                   ' 引用符や & を含む名前もそのまま保存され、その前方一致で探せる
+                   Assert.Equal("山田'&商事", Ui.Do(Function() list.DataGridView1("取引先名", 0).Value.ToString))
                    Ui.Do(Sub()
                              list.rbNameType2.Checked = True
-                             list.txtName.Text = "山田"
+                             list.txtName.Text = "山田'"
                              list.cbDelType.Checked = True
                          End Sub)
+                   Ui.Click(list.btnSearch)
+                   Ui.WaitUntil(Function() list.DataGridView1.RowCount = 1)
+                   Ui.Do(Sub() list.txtName.Text = "山田")
                    Ui.Click(list.btnSearch)
                    Ui.WaitUntil(Function() list.DataGridView1.RowCount = 2)
                    Assert.Equal("削", Ui.Do(Function() list.DataGridView1("削除フラグ名称", 1).Value.ToString))
