@@ -5,13 +5,11 @@ Namespace GrapeCity.Win.MultiRow
 
     Public Class CellEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal rowIndex As Integer, ByVal cellIndex As Integer, ByVal cellName As String, ByVal scope As CellScope)
-            Me.RowIndex = rowIndex
+        Public Sub New(ByVal cellIndex As Integer, ByVal cellName As String, ByVal scope As CellScope)
             Me.CellIndex = cellIndex
             Me.CellName = cellName
             Me.Scope = scope
         End Sub
-        Public ReadOnly Property RowIndex As Integer
         Public ReadOnly Property CellIndex As Integer
         Public ReadOnly Property CellName As String
         Public ReadOnly Property Scope As CellScope
@@ -133,7 +131,7 @@ Namespace GrapeCity.Win.MultiRow
             End If
             Dim cell As Cell = Me._cells(e.ColumnIndex)
             Dim scope As CellScope = If(e.RowIndex < 0, CellScope.ColumnHeader, CellScope.Row)
-            RaiseEvent CellContentClick(Me, New CellEventArgs(e.RowIndex, Me._template.Row.Cells.IndexOf(cell), cell.Name, scope))
+            RaiseEvent CellContentClick(Me, New CellEventArgs(Me._template.Row.Cells.IndexOf(cell), cell.Name, scope))
         End Sub
 
     End Class
