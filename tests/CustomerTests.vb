@@ -108,10 +108,19 @@ Public Class CustomerTests
                    Ui.Do(Sub()
                              frm.cbDeleteFlag.Checked = False
                              frm.txtTel.Text = "03-1234-5678"
+                             frm.txtZipCode1.Text = "160"
+                             frm.txtZipCode2.Text = "0023"
                          End Sub)
+                   ' 変更画面からも郵便番号で住所を引ける
+                   Ui.Click(frm.btnSearchAddress)
+                   Dim dlg = Ui.WaitFor(Of frmAddressSearch)()
+                   Ui.WaitUntil(Function() dlg.DataGridView1.RowCount = 1)
+                   Ui.Click(dlg.btnDecide)
+                   Ui.WaitUntil(Function() frm.txtBanti.Text = "西新宿")
                    Ui.Click(frm.btnCommit)
                    Ui.WaitUntil(Function() frm.IsDisposed)
                    Assert.Equal("0", Seed.Last("SELECT 削除フラグ FROM M_取引先"))
+                   Assert.Equal("東京都新宿区", Seed.Last("SELECT 都道府県 || 市区町村 FROM M_取引先"))
                    Ui.Click(list.btnRefer)
                    Dim refer = Ui.WaitFor(Of frmCustomerRefer)()
                    Assert.Equal("03-1234-5678", Ui.Do(Function() refer.txtTel.Text))
