@@ -28,7 +28,7 @@ Public MustInherit Class BaseReport
 
         ' The time is read once, at construction, with millisecond precision. Every row this
         ' object prints shares it.
-        Me.ReportNumber = String.Format("{0:yyyy/MM/dd hh:mm:ss.fff}", Now)
+        Me.ReportNumber = String.Format("{0:yyyy/MM/dd HH:mm:ss.fff}", Now)
     End Sub
 
     Protected Property RptSource As Object
