@@ -70,7 +70,7 @@ Public Class CsvFiles : Inherits Files
         ' DataGridViewの値をDataTableにコピーする
         For Each r In dgv.Rows
             ' 非表示行のデータはスキップ
-            If r.Visible = True Then
+            If r.Visible = True AndAlso Not r.IsNewRow Then
                 dr = dt.NewRow
 
                 ClmIdx = 0
@@ -258,55 +258,74 @@ Public Class CsvFiles : Inherits Files
         Dim sjisEnc As Encoding = Encoding.GetEncoding("Shift_JIS")
         ' Reads Shift_JIS to match the encoding used when writing.
         Dim sr As New StreamReader(file_name, sjisEnc)
+        Try
 
-        ' テキストと推測されるファイルをCSVとして読み込む
-        rowCnt = 0
-        ' An empty file returns a table with no columns and no rows.
-        While sr.EndOfStream = False
-            rowVal = sr.ReadLine
+            ' テキストと推測されるファイルをCSVとして読み込む
+            rowCnt = 0
+            ' An empty file returns a table with no columns and no rows.
+            While sr.EndOfStream = False
+                rowVal = sr.ReadLine
 
-            ' コンマによるファイル分割を設定する
-            clmVals = rowVal.Split(","c)
+                ' コンマによるファイル分割を設定する
+                clmVals = Split_CsvLine(rowVal)
 
-            If rowCnt = 0 Then
-                ' DataTableを生成する（カラム名）
-                For Each clmVal In clmVals
-                    '  項目文字列の前後にある余計な""を取り除く
-                    If clmVal.StartsWith(QUATE_FIND) Then
-                        ' At most one quote is removed from each end, e.g. "abc" becomes abc.
-                        clmVal = clmVal.Substring(1)
-                    End If
-                    If clmVal.EndsWith(QUATE_FIND) Then
-                        clmVal = clmVal.Substring(0, clmVal.Length - 1)
-                    End If
-                    dt.Columns.Add(clmVal)
-                Next
-            End If
+                If rowCnt = 0 Then
+                    ' DataTableを生成する（カラム名）
+                    For Each clmVal In clmVals
+                        '  項目文字列の前後にある余計な""を取り除く
+                        If clmVal.StartsWith(QUATE_FIND) Then
+                            ' At most one quote is removed from each end, e.g. "abc" becomes abc.
+                            clmVal = clmVal.Substring(1)
+                        End If
+                        If clmVal.EndsWith(QUATE_FIND) Then
+                            clmVal = clmVal.Substring(0, clmVal.Length - 1)
+                        End If
+                        dt.Columns.Add(clmVal)
+                    Next
+                Else
+                    ' データ行作成
+                    dr = dt.NewRow()
+                    clmNo = 0
+                    For Each clmVal In clmVals
+                        '  項目文字列の前後にある余計な""を取り除く
+                        If clmVal.StartsWith(QUATE_FIND) Then
+                            clmVal = clmVal.Substring(1)
+                        End If
+                        If clmVal.EndsWith(QUATE_FIND) Then
+                            clmVal = clmVal.Substring(0, clmVal.Length - 1)
+                        End If
+                        dr(clmNo) = clmVal
+                        clmNo += 1
+                    Next
 
-            ' データ行作成
-            dr = dt.NewRow()
-            clmNo = 0
-            For Each clmVal In clmVals
-                '  項目文字列の前後にある余計な""を取り除く
-                If clmVal.StartsWith(QUATE_FIND) Then
-                    clmVal = clmVal.Substring(1)
+                    ' データ行をテーブルに追加
+                    dt.Rows.Add(dr)
                 End If
-                If clmVal.EndsWith(QUATE_FIND) Then
-                    clmVal = clmVal.Substring(0, clmVal.Length - 1)
-                End If
-                dr(clmNo) = clmVal
-                clmNo += 1
-            Next
 
-            ' データ行をテーブルに追加
-            dt.Rows.Add(dr)
+                rowCnt = rowCnt + 1
+            End While
 
-            rowCnt = rowCnt + 1
-        End While
-
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
 
         Return (dt)
+    End Function
+
+    Private Function Split_CsvLine(ByVal line As String) As String()
+        Dim vals As New List(Of String)
+        Dim inQuote As Boolean = False
+        Dim start As Integer = 0
+        For i As Integer = 0 To line.Length - 1
+            If line(i) = """"c Then
+                inQuote = Not inQuote
+            ElseIf line(i) = ","c AndAlso Not inQuote Then
+                vals.Add(line.Substring(start, i - start))
+                start = i + 1
+            End If
+        Next
+        vals.Add(line.Substring(start))
+        Return vals.ToArray()
     End Function
 
 
