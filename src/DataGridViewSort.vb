@@ -79,7 +79,7 @@ Public Class DataGridViewSort : Implements IDisposable
 
         Dim dgv_sort_column As DataGridViewColumn = _dgv.Columns.Item(_sort_column)
         If _sort_order = System.Windows.Forms.SortOrder.None Then
-            _dgv.SortedColumn.HeaderCell.SortGlyphDirection = System.Windows.Forms.SortOrder.None
+            If _dgv.SortedColumn IsNot Nothing Then _dgv.SortedColumn.HeaderCell.SortGlyphDirection = System.Windows.Forms.SortOrder.None
         Else
             Dim dgv_sort_order As System.ComponentModel.ListSortDirection
             If _sort_order = System.Windows.Forms.SortOrder.Descending Then
@@ -108,8 +108,8 @@ Public Class DataGridViewSort : Implements IDisposable
         If _key_column2 > -1 AndAlso _key_column1 > -1 AndAlso _
             Not Validation.IsEmpty(_key_value2) Then
             For idx = 1 To _dgv.Rows.Count
-                If _key_value2 = _dgv(_key_column2, idx - 1).Value.ToString AndAlso _
-                    _key_value1 = _dgv(_key_column1, idx - 1).Value.ToString Then
+                If _key_value2 = Convert.ToString(_dgv(_key_column2, idx - 1).Value) AndAlso _
+                    _key_value1 = Convert.ToString(_dgv(_key_column1, idx - 1).Value) Then
                     _dgv.CurrentCell = _dgv(_key_column2, idx - 1)
                     Exit For
                 End If
@@ -121,7 +121,7 @@ Public Class DataGridViewSort : Implements IDisposable
         If _key_column2 <= -1 AndAlso _key_column1 > -1 AndAlso _
             Not Validation.IsEmpty(_key_value1) Then
             For idx = 1 To _dgv.Rows.Count
-                If _key_value1 = _dgv(_key_column1, idx - 1).Value.ToString Then
+                If _key_value1 = Convert.ToString(_dgv(_key_column1, idx - 1).Value) Then
                     _dgv.CurrentCell = _dgv(_key_column1, idx - 1)
                     Exit For
                 End If
