@@ -477,7 +477,7 @@ Public Class DbCharge
         Dim w_dt As DataTable
         Dim w_dr As DataRow
 
-        w_sb.Append(" SELECT MAX(担当者コード) AS 最大担当者コード")
+        w_sb.Append(" SELECT MAX(Val(担当者コード)) AS 最大担当者コード")
         w_sb.Append(" FROM M_担当者 ")
 
         w_sql = w_sb.ToString
@@ -493,8 +493,8 @@ Public Class DbCharge
 
         w_dr = w_dt.Rows(0)
 
-        ' Example: a maximum of "0042" gives 43 and then "0043". A maximum that is not numeric
-        ' makes CType throw, which Insert turns into a rollback and False.
+        ' Example: a maximum of "0042" gives 43 and then "0043". Codes are compared by their
+        ' numeric value, so "10000" ranks above "9999".
         Return String.Format("{0:" & FORMAT_CODE & "}", CType(w_dr("最大担当者コード").ToString, Long) + 1)
 
     End Function

@@ -13,9 +13,10 @@ Namespace Global.System.Data.OleDb
 
         Public Property ConnectionString As String = ""
 
-        ''' <summary>FORMAT 関数は SQLite 全体に一度だけ登録する（接続のたびに登録すると一覧が増え続ける）</summary>
+        ''' <summary>FORMAT と VAL の関数は SQLite 全体に一度だけ登録する（接続のたびに登録すると一覧が増え続ける）</summary>
         Shared Sub New()
             SqliteFunction.RegisterFunction(GetType(JetFormat))
+            SqliteFunction.RegisterFunction(GetType(JetVal))
         End Sub
 
         Friend ReadOnly Property Sqlite As SqliteConnection
@@ -195,6 +196,18 @@ Namespace Global.System.Data.OleDb
             Dim d As Date = Date.Parse(args(0).ToString, Globalization.CultureInfo.InvariantCulture)
             Dim fmt As String = args(1).ToString.Replace("YYYY", "yyyy").Replace("DD", "dd")
             Return d.ToString(fmt, Globalization.CultureInfo.CurrentCulture)
+        End Function
+
+    End Class
+
+    ''' <summary>Jet の VAL(文字列)：先頭の数字を数値として読む（数字でなければ 0）</summary>
+    <SqliteFunction(Name:="VAL", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class JetVal
+        Inherits SqliteFunction
+
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If args(0) Is Nothing OrElse args(0) Is DBNull.Value Then Return DBNull.Value
+            Return Val(args(0).ToString)
         End Function
 
     End Class
