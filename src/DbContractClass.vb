@@ -386,7 +386,7 @@ Public Class DbContractClass
         Dim w_dt As DataTable
         Dim w_dr As DataRow
 
-        w_sb.Append(" SELECT MAX(契約書種別コード) AS 最大契約書種別コード")
+        w_sb.Append(" SELECT MAX(Val(契約書種別コード)) AS 最大契約書種別コード")
         w_sb.Append(" FROM M_契約書種別 ")
 
         w_sql = w_sb.ToString
@@ -400,8 +400,8 @@ Public Class DbContractClass
         End If
 
         w_dr = w_dt.Rows(0)
-        ' Example: a maximum of "07" gives 8 and then "08". A non-numeric maximum makes CType
-        ' throw, which Insert turns into a rollback and False.
+        ' Example: a maximum of "07" gives 8 and then "08". Codes are compared by numeric value,
+        ' so "100" ranks above "99"; a non-numeric code counts as 0.
         Return String.Format("{0:" & FORMAT_CODE & "}", CType(w_dr("最大契約書種別コード").ToString, Long) + 1)
 
     End Function
