@@ -196,7 +196,7 @@ Public Class FilesAgreement
             Return
         End If
 
-        r_filepath = Path.Combine(r_path, source)
+        r_filepath = Path.Combine(r_subfolderpath, source)
 
         Try
             DeleteFile(r_filepath)
@@ -328,7 +328,7 @@ Public Class FilesAgreement
 
         Dim r_path As String
 
-        r_path = Get_SavePath()
+        r_path = Path.Combine(Get_SavePath(), subfolder)
 
         ' フォルダがない場合は抜ける
         If My.Computer.FileSystem.DirectoryExists(r_path) = False Then
