@@ -85,8 +85,8 @@ Public Class OleDbWrapper_for_Jet
 
     ''' <summary>Constructor</summary>
     Public Sub New()
-        ' Connection failures are shown as a message, not thrown, so a new instance can exist with
-        ' a connection that is not open.
+        ' Connection failures are shown as a message and then thrown, so no new instance is
+        ' returned with a connection that is not open.
         Connect()
     End Sub
 
@@ -160,6 +160,8 @@ Public Class OleDbWrapper_for_Jet
             _cn.Open()
         Catch ex As Exception
             MessageBox.Show("データベースに接続できません。管理者に連絡してください。", "メッセージ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If _cn IsNot Nothing Then _cn.Dispose()
+            Throw
         End Try
     End Sub
 
