@@ -512,7 +512,10 @@ Public Class SharedAgreementRegister
             Dim fa As New FilesAgreement
             Dim r_path As String = fa.Get_SavePath(v_code)
 
-            If fa(r_path, True) = False Then Return
+            If fa(r_path, True) = False Then
+                r_lv.EndUpdate()
+                Return
+            End If
 
             ''実媒体の取得
             wrk_agreement_folders = System.IO.Directory.GetDirectories(r_path)
