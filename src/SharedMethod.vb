@@ -14,10 +14,14 @@ Public Class SharedMethod
             Return ""
         End If
 
-        ' Only a start past the end returns "". A start equal to the length passes, and start plus
-        ' v_length must still fall inside the string.
+        ' Only a start past the end returns "". A start equal to the length passes, and a length
+        ' running past the end gives the rest of the string.
         If v_stTarget.Length < v_startindex Then
             Return ""
+        End If
+
+        If v_stTarget.Length < v_startindex + v_length Then
+            Return v_stTarget.Substring(v_startindex)
         End If
 
         ' For example, "ABCDE" from index 1 with length 3 gives "BCD".
