@@ -177,9 +177,18 @@ Public Class Validation
             Return False
         End If
 
-        ' CLng rounds fractions to the nearest even whole number, e.g. "2.5" becomes 2, and throws
-        ' OverflowException beyond the Long range.
-        Dim lValidatingString As Long = CLng(r_target.Text)
+        ' CLng rounds fractions to the nearest even whole number, e.g. "2.5" becomes 2. Values
+        ' beyond the Long range get the same warning as non-numeric text.
+        Dim lValidatingString As Long
+        Try
+            lValidatingString = CLng(r_target.Text)
+        Catch ex As OverflowException
+            MessageBox.Show("数字で入力してください。", _
+                            "メッセージ", _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Warning)
+            Return False
+        End Try
 
         ' Digits are grouped with no decimals, e.g. 1234567 becomes "1,234,567". The grouped text
         ' passes IsNumeric again on the next validation.
@@ -235,7 +244,12 @@ Public Class Validation
         If strName.Contains("Year") Then
 
         ElseIf strName.Contains("Month") Then
-            Dim iTmp As Integer = CInt(r_target.Text)
+            Dim iTmp As Integer
+            Try
+                iTmp = CInt(r_target.Text)
+            Catch ex As OverflowException
+                iTmp = 0
+            End Try
             If iTmp < 1 Or iTmp > 12 Then
                 MessageBox.Show("正しい日付を入力してください。", _
                                 "メッセージ", _
