@@ -106,12 +106,12 @@ Public Class frmAddressSearch
     ''' contents.
     ''' </summary>
     Private Sub Search_ZipCode()
-        If txtZipCode.TextLength <> 7 Then Exit Sub
+        Dim sZip As String = txtZipCode.Text.Trim
+        If sZip.Length <> 7 Then Exit Sub
 
         Dim dr As DataRow()
-        ' The text is placed in the filter expression unquoted, so it is expected to be digits
-        ' only.
-        dr = dtZip.Select("郵便番号=" & txtZipCode.Text)
+        ' The text is placed in the filter expression as a quoted string literal.
+        dr = dtZip.Select("郵便番号='" & sZip.Replace("'", "''") & "'")
 
         ' Clone copies only the schema, so the grid never binds dtZip itself.
         Dim dtSearchZip As DataTable = dtZip.Clone
