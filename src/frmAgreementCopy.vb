@@ -283,7 +283,8 @@ Public Class frmAgreementCopy
         'コピー実行 2:ファイルの書き込み
         Dim _ret_file As Boolean = False
         ' Files are written only after the insert succeeds, keyed by the number the insert
-        ' produced. If the file step fails after a good insert, the error branch below still runs.
+        ' produced. If the file step fails after a good insert, the user is told the new number and
+        ' the form closes.
         If _ret_copy Then _ret_file = prvcls.Set_CommitData_File(_hdrClmns.AgreementNumber, Me.lvFileList)
 
         ' The file result is checked only when the insert succeeded. The success message shows the
@@ -292,6 +293,11 @@ Public Class frmAgreementCopy
             MessageBox.Show("保存しました。" & vbCrLf & _
                             "契約書番号は[" & _hdrClmns.AgreementNumber & "]です。", _
                             "メッセージ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Me.Close()
+        ElseIf _ret_copy Then
+            Call MessageBox.Show("契約書は保存しましたが、添付ファイルの保存でエラーが発生しました。" & vbCrLf & _
+                                 "契約書番号は[" & _hdrClmns.AgreementNumber & "]です。" & vbCrLf & _
+                                 "システム管理者に連絡してください。", "メッセージ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
         Else
             Call MessageBox.Show("エラーが発生した為、保存できませんでした。" & vbCrLf & "システム管理者に連絡してください。", "メッセージ", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -635,6 +641,7 @@ Public Class frmAgreementCopy
     End Sub
 
     Private Sub lvFileList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvFileList.DoubleClick
+        If Me.lvFileList.SelectedItems.Count = 0 Then Exit Sub
         Dim lvi As ListViewItem = Me.lvFileList.SelectedItems(0)
         If lvi Is Nothing Then Exit Sub
 
