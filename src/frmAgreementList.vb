@@ -218,6 +218,7 @@ Public Class frmAgreementList
         ' ShowDialog blocks until the register form closes. The list is then refreshed whatever
         ' the result, keeping the user's current sort order.
         nextForm.ShowDialog()
+        nextForm.Dispose()
         ' 現在のソート順を保存
         dgv_sort.Update()
         '一覧を更新
@@ -292,6 +293,7 @@ Public Class frmAgreementList
         ' The modify form takes the contract number before it opens. After it closes, the list is
         ' reloaded and re-sorted the same way as after registration.
         nextForm.ShowDialog()
+        nextForm.Dispose()
         ' 現在のソート順を保存
         dgv_sort.Update()
         '一覧を更新
@@ -393,6 +395,7 @@ Public Class frmAgreementList
         Dim nextForm As New frmAgreementCopy
         nextForm.Key_AgreementNumber = wk_AgreementNumber
         nextForm.ShowDialog()
+        nextForm.Dispose()
         ' 現在のソート順を保存
         dgv_sort.Update()
         '一覧を更新
@@ -584,6 +587,7 @@ Public Class frmAgreementList
         nextForm.Disp_AgreementNumber = wk_AgreementNumber
         ' Modal, with no refresh afterwards. The list keeps its rows and sort unchanged.
         nextForm.ShowDialog()
+        nextForm.Dispose()
     End Sub
 #End Region
 
