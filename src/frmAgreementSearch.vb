@@ -189,6 +189,7 @@ Public Class frmAgreementSearch
         ' This runs after Init_Combo so the caller's preset is not reset. Disp_OrderType is an
         ' empty string when the caller never sets it.
         Me.cmbOrderType.SelectedValue = Me.Disp_OrderType
+        Me.cmbClass.SelectedValue = Me.Disp_Class
 
         ' Each picker ends on DBNull, so all four date ranges start unset. The assignment of Now
         ' before it is kept in this order; only the last value stays in the picker.
