@@ -267,6 +267,7 @@ Public Class frmChargeSearch
         If Not Validation.IsEmpty(frmCharge.Val_Code) Then
             Decide(frmCharge.Val_Code)
         End If
+        frmCharge.Dispose()
     End Sub
 #End Region
 
