@@ -89,6 +89,7 @@ Public Class frmContractClassList
         Dim frm As New frmContractClassRegister
         ' ShowDialog blocks, so the list is refreshed only after the register form closes.
         frm.ShowDialog()
+        frm.Dispose()
         dgv_sort.Update()
         Search()
         dgv_sort.Sort()
@@ -123,6 +124,7 @@ Public Class frmContractClassList
             Dim frm As New frmContractClassModify
             frm.Key_ContractClassCode = key
             frm.ShowDialog()
+            frm.Dispose()
             dgv_sort.Update()
             Search()
             dgv_sort.Sort()
