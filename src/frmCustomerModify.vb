@@ -243,7 +243,9 @@ Public Class frmCustomerModify
         ' The two postcode boxes are joined without a hyphen, so "100" and "0001" give "1000001",
         ' the same form that is saved.
         dlg.Key_ZipCode = String.Format("{0}{1}", txtZipCode1.Text.Trim, txtZipCode2.Text.Trim)
-        If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        Dim result As DialogResult = dlg.ShowDialog(Me)
+        dlg.Dispose()
+        If result = Windows.Forms.DialogResult.Cancel Then Exit Sub
         ' The address dialog's result is read from this form's Tag rather than from the dialog.
         ' Only the first row is used. If Tag holds no DataTable, no rows or an empty prefecture,
         ' the address boxes keep what was typed.
