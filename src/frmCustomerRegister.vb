@@ -300,7 +300,9 @@ Public Class frmCustomerRegister
 
 
         ' Cancelling the search leaves every address field unchanged.
-        If frmdlg.ShowDialog(Me) = Windows.Forms.DialogResult.Cancel Then
+        Dim result As DialogResult = frmdlg.ShowDialog(Me)
+        frmdlg.Dispose()
+        If result = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
 
