@@ -212,6 +212,7 @@ Public Class frmCustomerSearch
         If Not Validation.IsEmpty(f.Val_Code()) Then
             Decide(f.Val_Code()) ' 決定処理
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Validating_Zenkaku(sender As Object, e As System.ComponentModel.CancelEventArgs) _
