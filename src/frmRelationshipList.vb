@@ -422,6 +422,7 @@ Public Class frmRelationshipList
                 frm.Key_AgreementNumber = Me.GcMultiRow1.GetDisplayText(Me.GcMultiRow1.CurrentRow.Index, "tbc契約番号1")
 
                 frm.ShowDialog(Me)
+                frm.Dispose()
             Case "bc変更2"
                 Cursor.Current = Cursors.WaitCursor
 
@@ -436,6 +437,7 @@ Public Class frmRelationshipList
                 frm.Key_AgreementNumber = Me.GcMultiRow1.GetDisplayText(Me.GcMultiRow1.CurrentRow.Index, "tbc契約番号2")
 
                 frm.ShowDialog(Me)
+                frm.Dispose()
             Case "bc照会1"
                 Cursor.Current = Cursors.WaitCursor
 
