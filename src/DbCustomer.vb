@@ -510,7 +510,7 @@ Public Class DbCustomer
         ' MAX runs over all rows, including soft-deleted ones, so a deleted code is never handed
         ' out again.
         Dim sql As New System.Text.StringBuilder(1000)
-        sql.Append(" SELECT MAX(取引先コード) AS 最大取引先コード")
+        sql.Append(" SELECT MAX(Val(取引先コード)) AS 最大取引先コード")
         sql.Append(" FROM M_取引先 ")
 
         Dim ret As String = sql.ToString()
