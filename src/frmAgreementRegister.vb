@@ -193,10 +193,14 @@ Public Class frmAgreementRegister : Inherits BaseForm
             ret_f = prvcls.Set_CommitData_File(data_h.AgreementNumber, Me.lvFileList)
         End If
 
-        ' ret_f <> False is the same test as ret_f = True. If either the insert or the file copy
-        ' fails, the error message is shown and the form stays open with the entered data.
+        ' ret_f <> False is the same test as ret_f = True. If the insert fails, the error message
+        ' is shown and the form stays open with the entered data. If only the file copy fails, the
+        ' contract is already saved, so its number is shown and the form closes.
         If ret_du = True AndAlso ret_f <> False Then
             MessageBox.Show("保存しました。" & vbCrLf & "契約書番号は[" & data_h.AgreementNumber & "]です。", "メッセージ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Me.Close()
+        ElseIf ret_du = True Then
+            MessageBox.Show("契約書は保存しましたが、添付ファイルの保存でエラーが発生しました。" & vbCrLf & "契約書番号は[" & data_h.AgreementNumber & "]です。" & vbCrLf & "システム管理者に連絡してください。", "メッセージ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
         Else
             MessageBox.Show("エラーが発生した為、保存できませんでした。" & vbCrLf & "システム管理者に連絡してください。", "メッセージ", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -598,6 +602,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
         ' contract number.
         frm_refer.Key_AgreementNumber = param
         frm_refer.ShowDialog(Me)
+        frm_refer.Dispose()
     End Sub
 
     '[$1400-003]関連契約番号プルダウン内容削除処理
@@ -729,6 +734,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub lvFileList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvFileList.DoubleClick
+        If Me.lvFileList.SelectedItems.Count = 0 Then Exit Sub
         Dim item As ListViewItem = Me.lvFileList.SelectedItems(0)
         If item Is Nothing Then
             Exit Sub
