@@ -169,6 +169,7 @@ Public Class frmAgreementRefer
         '添付ファイルのダブルクリック時の処理
         Dim lvIte As ListViewItem
 
+        If lvFileList.SelectedItems.Count = 0 Then Return
         lvIte = lvFileList.SelectedItems(0)
         If lvIte Is Nothing Then
             Return
