@@ -709,6 +709,7 @@ Public Class frmAgreementModify
 
         cls.Key_AgreementNumber = AgreementNumber
         cls.ShowDialog(Me)
+        cls.Dispose()
 
     End Sub
     ''' <summary>
@@ -831,6 +832,7 @@ Public Class frmAgreementModify
     End Sub
 
     Private Sub lvFileList_DoubleClick(sender As Object, e As EventArgs) Handles lvFileList.DoubleClick
+        If lvFileList.SelectedItems.Count = 0 Then Exit Sub
         Dim lvi As ListViewItem = lvFileList.SelectedItems.Item(0)
         If lvi Is Nothing Then Exit Sub
 
