@@ -113,6 +113,7 @@ Public MustInherit Class BaseReport
         frm.CrystalReportViewer1.ReportSource = Me.RptSource
         ' Blocks until the user closes the preview.
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Protected MustOverride Function Create() As System.Data.DataSet

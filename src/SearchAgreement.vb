@@ -36,6 +36,7 @@ Public Class SearchAgreement
         r_search_form.Disp_TermFinish_To = term_finish_to
 
         Dim r_dr As Windows.Forms.DialogResult = r_search_form.ShowDialog
+        r_search_form.Dispose()
 
         ' キャンセル時、呼び出し元へ制御を戻す
         If r_dr = Windows.Forms.DialogResult.Cancel Then Return r_dr

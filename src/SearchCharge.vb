@@ -30,6 +30,7 @@ Public Class SearchCharge
 
         ' show 
         Dim r_dr As Windows.Forms.DialogResult = form.ShowDialog
+        form.Dispose()
         ' On Cancel both text boxes are left exactly as they were.
         If r_dr = DialogResult.Cancel Then Return r_dr
 

@@ -35,6 +35,7 @@ Public Class SearchCustomer
 
         ' show 
         Dim r_dr As Windows.Forms.DialogResult = form.ShowDialog
+        form.Dispose()
         ' On Cancel the code and name boxes are left unchanged.
         If r_dr = DialogResult.Cancel Then Return r_dr
 
@@ -75,6 +76,7 @@ Public Class SearchCustomer
 
         ' show 
         Dim r_dr As Windows.Forms.DialogResult = form.ShowDialog
+        form.Dispose()
         If r_dr = DialogResult.Cancel Then Return r_dr
 
         If r_dr = DialogResult.OK Then
@@ -113,6 +115,7 @@ Public Class SearchCustomer
 
         ' show 
         Dim r_dr As Windows.Forms.DialogResult = form.ShowDialog
+        form.Dispose()
         If r_dr = DialogResult.Cancel Then Return r_dr
 
         If r_dr = DialogResult.OK Then
@@ -148,6 +151,7 @@ Public Class SearchCustomer
 
         ' show 
         Dim r_dr As Windows.Forms.DialogResult = form.ShowDialog
+        form.Dispose()
         If r_dr = DialogResult.Cancel Then Return r_dr
 
         If r_dr = DialogResult.OK Then

@@ -547,6 +547,7 @@ Public Class frmAgreementCopy
         _cls.Key_AgreementNumber = _refreServiceNumber
         ' The reference form is shown modally with this form as owner.
         _cls.ShowDialog(Me)
+        _cls.Dispose()
 
     End Sub
 

@@ -168,6 +168,7 @@ Public Class frmChargeList
 
         Dim f As New frmChargeRegister
         f.ShowDialog()
+        f.Dispose()
         ' Update runs while the old rows are still bound and Sort runs after Search, so the user's
         ' ordering is carried over to the reloaded list.
         dgv_sort.Update()
@@ -207,6 +208,7 @@ Public Class frmChargeList
         ' ShowDialog blocks until the edit window closes, so the reload below sees the saved
         ' changes.
         f.ShowDialog()
+        f.Dispose()
         dgv_sort.Update()
         Call Me.Search()
         'ソート保持

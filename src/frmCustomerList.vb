@@ -148,6 +148,7 @@ Public Class frmCustomerList
         ' ShowDialog blocks, so the list is only reloaded after the register form closes.
         Dim frm As New frmCustomerRegister
         frm.ShowDialog()
+        frm.Dispose()
 
         'ソートを一度解除してデータを最新化してからまたソートする
         dgv_sort.Update()
@@ -216,6 +217,7 @@ Public Class frmCustomerList
         Dim frm As New frmCustomerModify
         frm.Key_CustomerCode = Call_CustomerCode
         frm.ShowDialog()
+        frm.Dispose()
 
         'ソートを一度解除してデータを最新化してからまたソートする
         dgv_sort.Update()
