@@ -47,6 +47,14 @@ Public Class ChargeTests
     End Sub
 
     <Fact>
+    Public Sub Register_NumbersOnPastFourDigitCodes()
+        Seed.Charge("担当1", "タントウ1", "")
+        Seed.Execute("UPDATE M_担当者 SET 担当者コード = '9999'")
+        Assert.Equal("10000", Seed.Charge("担当2", "タントウ2", ""))
+        Assert.Equal("10001", Seed.Charge("担当3", "タントウ3", ""))
+    End Sub
+
+    <Fact>
     Public Sub Modify_Refer_Delete_AndCsv()
         Seed.Charge("鈴木一郎", "スズキイチロウ", "")
         Dim path = IO.Path.Combine(IO.Path.GetTempPath, "charge.csv")

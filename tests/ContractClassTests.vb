@@ -27,6 +27,22 @@ Public Class ContractClassTests
     End Sub
 
     <Fact>
+    Public Sub Register_NumbersOnPastTwoDigitCodes()
+        Seed.ContractClass("業務委託")
+        Seed.Execute("UPDATE M_契約書種別 SET 契約書種別コード = '99'")
+        Seed.ContractClass("秘密保持")
+        Ui.Run(Sub()
+                   Dim list = Open_List()
+                   Ui.Click(list.btnRegister)
+                   Dim frm = Ui.WaitFor(Of frmContractClassRegister)()
+                   Ui.Do(Sub() frm.txtNameKanji.Text = "売買")
+                   Ui.Click(frm.btnCommit)
+                   Ui.WaitUntil(Function() list.DataGridView1.RowCount = 3)
+               End Sub)
+        Assert.Equal("101", Seed.Last("SELECT 契約書種別コード FROM M_契約書種別 WHERE 契約書種別名称 = '売買'"))
+    End Sub
+
+    <Fact>
     Public Sub Modify_Refer_AndDelete()
         Seed.ContractClass("業務委託")
         Ui.Run(Sub()

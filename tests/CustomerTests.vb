@@ -128,6 +128,29 @@ Public Class CustomerTests
     End Sub
 
     <Fact>
+    Public Sub Register_NumbersOnPastFourDigitCodes()
+        Seed.Customer("会社1", "カイシャ1")
+        Seed.Execute("UPDATE M_取引先 SET 取引先コード = '9999'")
+        Assert.Equal("10000", Seed.Customer("会社2", "カイシャ2"))
+        Assert.Equal("10001", Seed.Customer("会社3", "カイシャ3"))
+    End Sub
+
+    <Fact>
+    Public Sub Modify_OpensACustomerSavedWithAShortZipCode()
+        Seed.Customer("山田商事", "ヤマダショウジ")
+        Seed.Execute("UPDATE M_取引先 SET 郵便番号 = '10'")
+        Ui.Run(Sub()
+                   Dim list = Open_List()
+                   Ui.Click(list.btnSearch)
+                   Ui.WaitUntil(Function() list.DataGridView1.RowCount = 1)
+                   Ui.Click(list.btnModify)
+                   Dim frm = Ui.WaitFor(Of frmCustomerModify)()
+                   Assert.Equal("10", Ui.Do(Function() frm.txtZipCode1.Text))
+                   Assert.Equal("", Ui.Do(Function() frm.txtZipCode2.Text))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Delete_SetsTheFlagAndDropsTheRowFromTheList()
         Seed.Customer("山田商事", "ヤマダショウジ")
         Ui.Run(Sub()

@@ -31,6 +31,13 @@ Public Module Seed
         Return h.AgreementNumber
     End Function
 
+    ''' <summary>テスト用データベースで SQL を一つ実行する（画面では作れない状態を作る）</summary>
+    Public Sub Execute(ByVal sql As String)
+        Using odw As New OleDbWrapper_for_Jet
+            odw.Execute(sql)
+        End Using
+    End Sub
+
     ''' <summary>テスト用データベースの値を一つ読む</summary>
     Public Function Last(ByVal sql As String) As String
         Using odw As New OleDbWrapper_for_Jet
