@@ -1448,9 +1448,9 @@ Public Class DbAgreement
         ' DBNull test is needed as well as the empty-table test. In both cases numbering starts at
         ' suffix 001.
         If dt1.Rows.Count = 0 Then
-            Return value_yyyymmdd & String.Format("{0:000}", FORMAT_FILE_NUM)
+            Return value_yyyymmdd & String.Format("{0:" & FORMAT_HEADER_NUM & "}", FORMAT_FILE_NUM)
         ElseIf dt1.Rows(0).Item("最大契約書番号").Equals(DBNull.Value) Then
-            Return value_yyyymmdd & String.Format("{0:000}", FORMAT_FILE_NUM)
+            Return value_yyyymmdd & String.Format("{0:" & FORMAT_HEADER_NUM & "}", FORMAT_FILE_NUM)
         End If
 
         dr1 = dt1.Rows(0)
@@ -1460,7 +1460,7 @@ Public Class DbAgreement
 
         ' CLng throws if the suffix is not numeric. The exception reaches Insert's Catch, which
         ' rolls back and returns False.
-        Return value_yyyymmdd & String.Format("{0:000}", CLng(value_no) + FORMAT_FILE_NUM)
+        Return value_yyyymmdd & String.Format("{0:" & FORMAT_HEADER_NUM & "}", CLng(value_no) + FORMAT_FILE_NUM)
 
     End Function
 

@@ -520,14 +520,14 @@ Public Class DbCustomer
 
         ' An empty table makes MAX return NULL, so the first code is "0001".
         If dt.Rows.Count = 0 OrElse dt.Rows(0)("最大取引先コード").Equals(DBNull.Value) Then
-            Return String.Format("{0:0000}", 1)
+            Return String.Format("{0:" & FORMAT_CODE & "}", 1)
         Else
 
             ' For example, "0041" becomes 41, plus 1 gives 42, formatted as "0042".
             Dim dr As DataRow = dt.Rows(0)
 
             '文字列連結を防ぐため、Int64型に変換してから＋１する。
-            Return String.Format("{0:0000}", CLng(dr("最大取引先コード").ToString) + 1)
+            Return String.Format("{0:" & FORMAT_CODE & "}", CLng(dr("最大取引先コード").ToString) + 1)
         End If
     End Function
 
