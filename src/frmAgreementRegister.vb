@@ -499,7 +499,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
         Next
     End Sub
 
-    '[$1400-001]契約検索ボタンイベント
+    '契約検索ボタンイベント
     ''' <summary>
     ''' 契約検索ボタンが押下された場合の処理です
     ''' </summary>
@@ -584,7 +584,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
         End If
     End Sub
 
-    '[$1400-002]契約照会ボタンイベント
+    '契約照会ボタンイベント
     Private Sub btnReferAgreement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReferAgreement.Click
         '対象項目が選択(入力)されていない場合はエラー
         If Validation.IsEmpty(cmbRelationship.Text) Then
@@ -605,7 +605,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
         frm_refer.Dispose()
     End Sub
 
-    '[$1400-003]関連契約番号プルダウン内容削除処理
+    '関連契約番号プルダウン内容削除処理
     ''' <summary>
     ''' Deleteキーが押下された場合の処理です。 
     ''' </summary>
@@ -633,7 +633,7 @@ Public Class frmAgreementRegister : Inherits BaseForm
 
     End Sub
 
-    '[$1409-002]フォーム情報切り替え(受発注区分 = コンボボックス)
+    'フォーム情報切り替え(受発注区分 = コンボボックス)
     ''' <summary>
     ''' 受発注区分が選択された場合の処理です
     ''' </summary>
